@@ -166,6 +166,7 @@ Public Class ApplicationPriorityManagerSetting
             SelectLogicStatus(10) = 0
             SelectLogicTrue(10) = 0
             SelectLogicFalse(10) = 0
+            SettingEditFlag = 1
             Call ListViewDrawProc()
             ToolStripStatusLabel1.Text = "削除されました"
         Else
