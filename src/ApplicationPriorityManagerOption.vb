@@ -79,6 +79,8 @@ Public Class ApplicationPriorityManagerOption
     Public Sub StartUpPathGet()
         Try
             StartUpPath = System.Environment.GetFolderPath(Environment.SpecialFolder.Startup)
+            ' Mono has no startup folder: take a Linux desktop's, autostart in the user's settings folder.
+            If StartUpPath = "" Then StartUpPath = System.IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "autostart")
         Catch exception As Exception
             StartUpPath = ""
         End Try
