@@ -41,6 +41,11 @@ Public MustInherit Class FormTest
         Return Setting.ListView1.Items(I).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(S) S.Text).ToArray()
     End Function
 
+    ''' <summary>Clicks a check box as the mouse does: it toggles and raises Click.</summary>
+    Protected Shared Sub ClickCheckBox(Box As CheckBox)
+        GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Box, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Hands the next modal dialog of type T to Fill once it is open.</summary>
     Protected Shared Sub OnDialog(Of T As Form)(Fill As Action(Of T))
         Dim Poll As New Timer() With {.Interval = 50}
