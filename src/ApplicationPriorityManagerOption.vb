@@ -183,6 +183,8 @@ Public Class ApplicationPriorityManagerOption
             Exit Sub
         End If
         ''***変更があったものを登録
+        ' A failure of an earlier press is cleared, so a press after its cause is fixed can save.
+        ApplicationError = 0
         If DesktopShortCutFlag <> ApplicationPriorityManager.DesktopShortCutFlag Then
             If DesktopShortCutFlag = 0 Then
                 DeleteDeskTopShortCut()
