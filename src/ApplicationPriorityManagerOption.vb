@@ -8,9 +8,6 @@ Public Class ApplicationPriorityManagerOption
     Public Shared ExeFileName, ExeFilePath, DesktopPath, StartUpPath As String
 
     Private Sub ApplicationPriorityManagerOption_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim x As Double
-        Dim k2 As Integer
-        Dim k1 As Integer
         ' These fields are Shared, so they keep values from an earlier opening of the dialog and
         ' must be reset on each load.
         ApplicationError = 0
@@ -43,13 +40,10 @@ Public Class ApplicationPriorityManagerOption
         ' The interval is held in milliseconds and the list index is seconds minus one. For
         ' example, 3000 gives 3 and selects index 2 ("3"). A value outside 1000–9000 gives an
         ' index outside 0–8, which SetSelected rejects.
-        x = ManagerSleepInterval / 1000
-        k2 = CInt(x)
         ListBox1.ClearSelected()
-        k1 = k2 - 1
         ' Selecting raises SelectedIndexChanged, which rewrites the copy as whole seconds times
         ' 1000.
-        ListBox1.SetSelected(k1, True)
+        ListBox1.SetSelected(CInt(ManagerSleepInterval / 1000) - 1, True)
 
         ToolStripStatusLabel1.Text = ""
 
@@ -87,18 +81,18 @@ Public Class ApplicationPriorityManagerOption
     End Sub
     ''***デスクトップショートカット作成Sub
     Public Sub CreateDeskTopShortCut()
-        Dim WshShell, URLShortcut As Object
+        Dim WshShell, Shortcut As Object
         Try
             WshShell = CreateObject("WScript.Shell")
             ' The same file name is used in both folders, and the Delete subs rely on it.
-            URLShortcut = WshShell.CreateShortcut(DesktopPath & "\" & "ApplicationPriorityManager.lnk")
+            Shortcut = WshShell.CreateShortcut(DesktopPath & "\" & "ApplicationPriorityManager.lnk")
         Catch exception As Exception
             ApplicationError = 1
             MsgBox("デスクトップへのショートカット作成に失敗しました")
             Exit Sub
         End Try
         Try
-            With URLShortcut
+            With Shortcut
                 .TargetPath = ExeFileName
                 .WorkingDirectory = ExeFilePath
                 .Save()
@@ -111,17 +105,17 @@ Public Class ApplicationPriorityManagerOption
     End Sub
     ''***スタートアップショートカット作成Sub
     Public Sub CreateStartUpShortCut()
-        Dim WshShell, URLShortcut As Object
+        Dim WshShell, Shortcut As Object
         Try
             WshShell = CreateObject("WScript.Shell")
-            URLShortcut = WshShell.CreateShortcut(StartUpPath & "\" & "ApplicationPriorityManager.lnk")
+            Shortcut = WshShell.CreateShortcut(StartUpPath & "\" & "ApplicationPriorityManager.lnk")
         Catch exception As Exception
             ApplicationError = 1
             MsgBox("スタートアップへのショートカット作成に失敗しました")
             Exit Sub
         End Try
         Try
-            With URLShortcut
+            With Shortcut
                 .TargetPath = ExeFileName
                 .WorkingDirectory = ExeFilePath
                 .Save()
@@ -256,10 +250,8 @@ Public Class ApplicationPriorityManagerOption
             ToolStripStatusLabel1.Text = "インターバルは１～９を選択してください"
             Exit Sub
         End If
-        Dim k As Integer
         ' Index 0 to 8 maps to 1 to 9 seconds. For example, index 4 gives 5000.
-        k = ListBox1.SelectedIndex + 1
-        ManagerSleepInterval = k * 1000
+        ManagerSleepInterval = (ListBox1.SelectedIndex + 1) * 1000
     End Sub
 
 End Class
