@@ -56,10 +56,8 @@ Public Class ApplicationPriorityManagerEdit
 
         ListBox2.ClearSelected()
         If (SelectProcessEasyDisp <> 0) Then
-            Dim EasyDisp As Integer
             ' This undoes the plus-1 encoding. A value of 0 leaves the list with no selection.
-            EasyDisp = SelectProcessEasyDisp - 1
-            ListBox2.SetSelected(EasyDisp, True)
+            ListBox2.SetSelected(SelectProcessEasyDisp - 1, True)
         End If
 
         If (SelectProcessManagerComplete = 0) Then
@@ -72,9 +70,7 @@ Public Class ApplicationPriorityManagerEdit
 
         ListBox3.ClearSelected()
         If (SelectLogicStatus <> 0) Then
-            Dim LogicStatus As Integer
-            LogicStatus = SelectLogicStatus - 1
-            ListBox3.SetSelected(LogicStatus, True)
+            ListBox3.SetSelected(SelectLogicStatus - 1, True)
         End If
 
         ListBox4.ClearSelected()
