@@ -30,13 +30,13 @@ Public Class ApplicationPriorityManager
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim FC As New ApplicationPriorityManagerSetting()
-        FC.ShowDialog(Me)
+        Dim SettingForm As New ApplicationPriorityManagerSetting()
+        SettingForm.ShowDialog(Me)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim FC As New ApplicationPriorityManagerOption()
-        FC.ShowDialog(Me)
+        Dim OptionForm As New ApplicationPriorityManagerOption()
+        OptionForm.ShowDialog(Me)
     End Sub
 
     ''' <summary>

@@ -101,10 +101,9 @@ Public Class ApplicationPriorityManagerSetting
             ToolStripStatusLabel1.Text = "選択してから【編集】を押してください"
             Exit Sub
         End If
-        Dim LSI As New ListViewItem()
-        LSI = ListView1.SelectedItems(0)
-        If LSI.Index <> 0 Then
-            SettingEditIndex = LSI.Index
+        Dim SelectedItem As ListViewItem = ListView1.SelectedItems(0)
+        If SelectedItem.Index <> 0 Then
+            SettingEditIndex = SelectedItem.Index
         Else '新規登録の場合
             SettingEditIndex = 0
             ' Counting down leaves the lowest blank slot in SettingEditIndex, which keeps filled
@@ -116,15 +115,14 @@ Public Class ApplicationPriorityManagerSetting
                 End If
             Next
         End If
-        Dim Result As DialogResult
         If SettingEditIndex = 0 Then
             ' The popup closes by itself after one second. Type 0 shows only an OK button.
-            Result = CreateObject("WScript.Shell").Popup("設定は１０個までしか登録できません", 1, _
+            CreateObject("WScript.Shell").Popup("設定は１０個までしか登録できません", 1, _
                                         "このメッセージは１秒後自動的に閉じます", 0)
             ToolStripStatusLabel1.Text = "設定は１０個までしか登録できません"
         Else
-            Dim FC2 As New ApplicationPriorityManagerEdit()
-            FC2.ShowDialog(Me)
+            Dim EditForm As New ApplicationPriorityManagerEdit()
+            EditForm.ShowDialog(Me)
             ' The list is redrawn only when SettingEditFlag is 1 after the dialog returns.
             If SettingEditFlag = 1 Then
                 Call ListViewDrawProc()
@@ -138,13 +136,12 @@ Public Class ApplicationPriorityManagerSetting
             ToolStripStatusLabel1.Text = "選択してから【削除】を押してください"
             Exit Sub
         End If
-        Dim LSI As New ListViewItem()
-        LSI = ListView1.SelectedItems(0)
-        If LSI.Index <> 0 Then
+        Dim SelectedItem As ListViewItem = ListView1.SelectedItems(0)
+        If SelectedItem.Index <> 0 Then
             ' Later rules move up one slot so no gap remains. For example, deleting slot 3 moves
             ' slot 4 to 3, and so on through slot 10 to 9.
-            If LSI.Index <> 10 Then
-                For J As Integer = LSI.Index To 9
+            If SelectedItem.Index <> 10 Then
+                For J As Integer = SelectedItem.Index To 9
                     Dim K As Integer = J + 1
                     SelectProcessFlag(J) = SelectProcessFlag(K)
                     SelectProcessName(J) = SelectProcessName(K)
